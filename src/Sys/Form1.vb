@@ -1,4 +1,3 @@
-Imports PXI1010
 Namespace Sys
 Public Class Form1
 
@@ -9,18 +8,18 @@ Public Class Form1
     Dim speedX As Integer
     Dim speedY As Integer
     Dim hDevice As Integer
-    Dim DLX As PXI1010_PAPA_DataList
-    Dim DLY As PXI1010_PAPA_DataList
-    Dim LCX As PXI1010_PAPA_LCData
-    Dim LCY As PXI1010_PAPA_LCData
+    Dim DLX As ART1010_PARA_DataList
+    Dim DLY As ART1010_PARA_DataList
+    Dim LCX As ART1010_PARA_LCData
+    Dim LCY As ART1010_PARA_LCData
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This is a decelerating stop, and it runs only when the form closes.
-        PXI1010_DecStop(hDevice, 3)
+        ART1010_DecStop(hDevice, 3)
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        hDevice = PXI1010_CreateDevice(0)
+        hDevice = ART1010_CreateDevice(0)
 
         ' AxisNum must be set before the counter calls below, which choose the axis through it;
         ' the tick handler reads it too.
@@ -40,10 +39,10 @@ Public Class Form1
         '我们想将轴1的逻辑位置计数器的值设置为0
 
         '调用下面的这个函数之后，我们可以通过PXI1010_ReadLP方法来读取轴1的逻辑位置计数器的值，会发现该值为0
-        PXI1010_SetLP(hDevice, LCX.AxisNum, 0)
+        ART1010_SetLP(hDevice, LCX.AxisNum, 0)
 
         ' 为了保证逻辑位置计数器和编码器计数器一样，调用下面的函数，将轴1的编码器计数器的值也设置为0
-        PXI1010_SetEP(hDevice, LCX.AxisNum, 0)
+        ART1010_SetEP(hDevice, LCX.AxisNum, 0)
 
         '--------------------------------------------------------------
         ' 在每次启动之前，我们建议您调用下面的函数，这样可以保证电脑上面开启了我们所提供的
@@ -57,11 +56,11 @@ Public Class Form1
         ' 为0，因为在设置为非0的情况下，两次运动可能精度略有不同。对于直线，之前提到过，
         ' Accofst没有误差，对于直线或S曲线运动，也不会影响最大速度，所以对于直线运动，
         ' Accofst参数不是有用的。
-        PXI1010_SetAccofst(hDevice, LCX.AxisNum, 0)
+        ART1010_SetAccofst(hDevice, LCX.AxisNum, 0)
 
         ' 调用下面的函数会将DLX这个结构体中的所有信息传递给C++，不包括S曲线中的加速度误差值
         ' AccOfst。
-        PXI1010_InitLVDV(hDevice, DLX, LCX)
+        ART1010_InitLVDV(hDevice, DLX, LCX)
 
         '-----------------------------------------------------------------
 
@@ -80,16 +79,16 @@ Public Class Form1
         LCY.Direction = 1
 
         ' 我们想将轴2的逻辑位置计数器的值设置为0
-        PXI1010_SetLP(hDevice, LCY.AxisNum, 0)
+        ART1010_SetLP(hDevice, LCY.AxisNum, 0)
 
         ' 为了保证逻辑位置计数器和编码器计数器一样，调用下面的函数，将轴2的编码器计数器的值也设置为0
-        PXI1010_SetEP(hDevice, LCY.AxisNum, 0)
+        ART1010_SetEP(hDevice, LCY.AxisNum, 0)
 
         ' 调用下面的函数会将DLY这个结构体中的所有信息传递给C++
-        PXI1010_InitLVDV(hDevice, DLY, LCY)
+        ART1010_InitLVDV(hDevice, DLY, LCY)
 
         ' 开始两轴运动
-        PXI1010_Start2D(hDevice)
+        ART1010_Start2D(hDevice)
 
         ' Enabled only after both axes are set up and started, because each tick uses hDevice and
         ' the AxisNum fields assigned above.
@@ -99,15 +98,15 @@ Public Class Form1
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' This reads DLX.Multiple, so the readout follows whatever Multiple is set in Form1_Load.
-        speedX = PXI1010_ReadCV(hDevice, LCX.AxisNum) * DLX.Multiple
+        speedX = ART1010_ReadCV(hDevice, LCX.AxisNum) * DLX.Multiple
         ' With Multiple at 1, a raw reading of 20 shows as 20 * 1 * 125 = 2500.
-        AX = PXI1010_ReadCA(hDevice, LCX.AxisNum) * DLX.Multiple * 125
+        AX = ART1010_ReadCA(hDevice, LCX.AxisNum) * DLX.Multiple * 125
 
-        LPX = PXI1010_ReadLP(hDevice, LCX.AxisNum)
-        speedY = PXI1010_ReadCV(hDevice, LCY.AxisNum) * DLY.Multiple
-        AY = PXI1010_ReadCA(hDevice, LCY.AxisNum) * DLY.Multiple * 125
+        LPX = ART1010_ReadLP(hDevice, LCX.AxisNum)
+        speedY = ART1010_ReadCV(hDevice, LCY.AxisNum) * DLY.Multiple
+        AY = ART1010_ReadCA(hDevice, LCY.AxisNum) * DLY.Multiple * 125
 
-        LPY = PXI1010_ReadLP(hDevice, LCY.AxisNum)
+        LPY = ART1010_ReadLP(hDevice, LCY.AxisNum)
 
         TextBox_AD0.Text = CStr(speedX)
         TextBox_AD1.Text = CStr(AX)
