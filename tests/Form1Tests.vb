@@ -37,14 +37,14 @@ Public Class Form1Tests
             Thread.Sleep(10)
         End While
 
+        Dim ShownX = CInt(Form.TextBox_AD2.Text), ShownY = CInt(Form.TextBox_AD5.Text)
         Assert.Equal("8000", Form.TextBox_AD0.Text)
         Assert.Equal("0", Form.TextBox_AD1.Text)
-        Assert.InRange(CInt(Form.TextBox_AD2.Text), 1, 139999)
+        Assert.InRange(ShownX, 1, 139999)
         Assert.Equal("8000", Form.TextBox_AD3.Text)
         Assert.Equal("0", Form.TextBox_AD4.Text)
-        Assert.InRange(CInt(Form.TextBox_AD5.Text), 1, 109999)
+        Assert.InRange(ShownY, 1, 109999)
 
-        Dim ShownX = CInt(Form.TextBox_AD2.Text), ShownY = CInt(Form.TextBox_AD5.Text)
         Dim hDevice = CInt(GetType(Form1).GetField("hDevice", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form))
         Form.Close()
         Thread.Sleep(500)
