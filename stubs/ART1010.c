@@ -52,6 +52,8 @@ static int position(const Axis *x, double t)
 
 int ART1010_CreateDevice(int DeviceID) { return DeviceID == 0 ? 1 : -1; }
 
+int ART1010_ReleaseDevice(int hDevice) { return hDevice == 1; }
+
 int ART1010_SetLP(int hDevice, int AxisNum, int Data)
 {
     for (int i = 0; i < 2; i++) if (AxisNum >> i & 1) axes[i].lp += Data - position(&axes[i], now());

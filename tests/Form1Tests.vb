@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Threading
 Imports System.Windows.Forms
 Imports Sys
@@ -45,8 +44,8 @@ Public Class Form1Tests
         Assert.Equal("0", Form.TextBox_AD4.Text)
         Assert.InRange(ShownY, 1, 109999)
 
-        Dim hDevice = CInt(GetType(Form1).GetField("hDevice", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form))
         Form.Close()
+        Dim hDevice = ART1010_CreateDevice(0)
         Thread.Sleep(500)
         Dim X = ART1010_ReadLP(hDevice, ART1010_XAXIS)
         Dim Y = ART1010_ReadLP(hDevice, ART1010_YAXIS)

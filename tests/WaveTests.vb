@@ -13,8 +13,8 @@ Public Class WaveTests
     <Fact>
     Public Sub GenerateWaveFillsEachTypeFromSegmentAddr()
         Dim Sine = Generate(WAVE_SINE, 0)
-        Assert.Equal(32767US, Sine(0))
-        Assert.Equal(65535US, Sine(25))
+        Assert.Equal(2047US, Sine(0))
+        Assert.Equal(4095US, Sine(25))
         Assert.Equal(0US, Sine(75))
 
         Dim Triangle = Generate(WAVE_TRIGANGLE, 0)
@@ -25,10 +25,11 @@ Public Class WaveTests
         Assert.Equal(2047US, Triangle(100))
 
         Dim Pulse = Generate(WAVE_PULSE, 10)
-        Assert.Equal(4095US, Pulse(0))
-        Assert.Equal(4095US, Pulse(31))
-        Assert.Equal(0US, Pulse(32))
-        Assert.Equal(4095US, Pulse(64))
+        Assert.Equal(0US, Pulse(9))
+        Assert.Equal(4095US, Pulse(10))
+        Assert.Equal(4095US, Pulse(41))
+        Assert.Equal(0US, Pulse(42))
+        Assert.Equal(4095US, Pulse(74))
         Assert.Equal(0US, Pulse(137))
 
         Dim DC = Generate(WAVE_DC, 10)

@@ -380,14 +380,14 @@ Module ART1010
     '中断设置函数
     '***************************************
     <DllImport("ART1010", EntryPoint:="ART1010_SetInterruptBit", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
-    Public Function ART1010_SetInterruptBit(ByVal hDevice As Integer, ByVal AxisNum As Integer, ByRef pPara As ART1010_PARA_Interrupt) As Object
+    Public Function ART1010_SetInterruptBit(ByVal hDevice As Integer, ByVal AxisNum As Integer, ByRef pPara As ART1010_PARA_Interrupt) As Integer
     End Function
 
     '***************************************
     '外部信号模式设置函数
     '***************************************
     <DllImport("ART1010", EntryPoint:="ART1010_ExtMode", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
-    Public Function ART1010_ExtMode(ByVal hDevice As Integer, ByVal AxisNum As Integer, ByRef pPara As ART1010_PARA_ExpMode) As Object
+    Public Function ART1010_ExtMode(ByVal hDevice As Integer, ByVal AxisNum As Integer, ByRef pPara As ART1010_PARA_ExpMode) As Integer
     End Function
 
     '*************************************************************************************************
@@ -549,7 +549,7 @@ Module ART1010
     ''' arrives as True and 0 as False.
     ''' </summary>
     <DllImport("PXI8622", EntryPoint:="PXI8622_getch", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)> _
-    Public Function PXI8622_getch() As String
+    Public Function PXI8622_getch() As Integer
     End Function
 
 End Module

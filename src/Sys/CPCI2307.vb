@@ -35,7 +35,7 @@ Friend Module CPCI2307
 	Declare Function CPCI2307_ReadPortByte Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger) As Int32
 	Declare Function CPCI2307_ReadPortWord Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger) As Int16
 	Declare Function CPCI2307_ReadPortULong Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger) As UInteger
-	Declare Function CPCI2307_CreateFileObject Lib "CPCI2307" (ByVal hDevice As IntPtr, ByVal NewFileName As Int32, ByVal Mode As Int32) As Int32
+	Declare Function CPCI2307_CreateFileObject Lib "CPCI2307" (ByVal hDevice As IntPtr, ByVal NewFileName As String, ByVal Mode As Int32) As Int32
 	Declare Function CPCI2307_WriteFile Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pDataBuffer As Int16, ByVal nWriteSizeBytes As UInteger) As Int32
 	Declare Function CPCI2307_ReadFile Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pDataBuffer As Int16, ByVal OffsetBytes As UInteger, ByVal nReadSizeBytes As UInteger) As Int32
 	Declare Function CPCI2307_SetFileOffset Lib "CPCI2307" (ByVal hFileObject As IntPtr, ByVal nOffsetBytes As UInteger) As Int32

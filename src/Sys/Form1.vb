@@ -16,6 +16,7 @@ Public Class Form1
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This is a decelerating stop, and it runs only when the form closes.
         ART1010_DecStop(hDevice, 3)
+        ART1010_ReleaseDevice(hDevice)
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

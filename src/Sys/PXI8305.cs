@@ -1,5 +1,6 @@
 using System;
 using System.Runtime.InteropServices;
+using System.Text;
 
 namespace Sys
 {
@@ -266,7 +267,7 @@ namespace Sys
         /// PXI8305_ReleaseFile.
         /// </summary>
         [DllImport("PXI8305.DLL")]
-        public static extern IntPtr PXI8305_CreateFileObject(IntPtr hDevice, ref String strFileName, int Mode); 
+        public static extern IntPtr PXI8305_CreateFileObject(IntPtr hDevice, String strFileName, int Mode); 
         /// <summary>
         /// The size here is in bytes although the buffer is ushort. For example, 4096 samples take
         /// 8192 bytes.
@@ -286,29 +287,29 @@ namespace Sys
         [DllImport("PXI8305.DLL")]
         public static extern int PXI8305_ReleaseFile(IntPtr hFileObject);
         [DllImport("PXI8305.DLL")]
-        public static extern int PXI8305_GetDiskFreeBytes(ref String strDiskName);
+        public static extern int PXI8305_GetDiskFreeBytes(String strDiskName);
         [DllImport("PXI8305.DLL")]
         public static extern IntPtr PXI8305_CreateSystemEvent();
         [DllImport("PXI8305.DLL")]
         public static extern int PXI8305_ReleaseSystemEvent(IntPtr hEvent);
         [DllImport("PXI8305.DLL")]
-        public static extern int PXI8305_SaveParaInt(IntPtr hDevice, ref String strParaName,int nValue);
+        public static extern int PXI8305_SaveParaInt(IntPtr hDevice, String strParaName,int nValue);
         /// <summary>
         /// This returns uint even though nDefaultVal is int.
         /// </summary>
         [DllImport("PXI8305.DLL")]
-        public static extern uint PXI8305_LoadParaInt(IntPtr hDevice, ref String strParaName, int nDefaultVal);
+        public static extern uint PXI8305_LoadParaInt(IntPtr hDevice, String strParaName, int nDefaultVal);
         [DllImport("PXI8305.DLL")]
-        public static extern int PXI8305_SaveParaString(IntPtr hDevice, ref String strParaName, ref String strParaVal);
+        public static extern int PXI8305_SaveParaString(IntPtr hDevice, String strParaName, String strParaVal);
         [DllImport("PXI8305.DLL")]
-        public static extern int PXI8305_LoadParaString(IntPtr hDevice, ref String strParaName, ref String strParaVal, ref String strDefaultVal);
+        public static extern int PXI8305_LoadParaString(IntPtr hDevice, String strParaName, StringBuilder strParaVal, String strDefaultVal);
         /// <summary>
         /// The result is unsigned.
         /// </summary>
         [DllImport("PXI8305.DLL")]
-        public static extern uint PXI8305_GetLastErrorEx(String strFuncName, String strErrorMsg);
+        public static extern uint PXI8305_GetLastErrorEx(String strFuncName, StringBuilder strErrorMsg);
         [DllImport("PXI8305.DLL")]
-        public static extern int PXI8305_RemoveLastErrorEx(ref String strFuncName); 
+        public static extern int PXI8305_RemoveLastErrorEx(String strFuncName); 
         #endregion
     }
 }

@@ -240,7 +240,7 @@ Module PXI8622
 	Public Declare Function PXI8622_ReadPortWord Lib "PXI8622" (ByVal hDevice As Integer, ByVal nPort As Short) As Short
 	Public Declare Function PXI8622_ReadPortUinteger Lib "PXI8622" (ByVal hDevice As Integer, ByVal nPort As Short) As Integer
 	'File Functions
-	Public Declare Function PXI8622_CreateFileObject Lib "PXI8622" (ByVal hDevice As Integer, ByRef strFileName As String, ByVal Mode As Short) As Integer
+	Public Declare Function PXI8622_CreateFileObject Lib "PXI8622" (ByVal hDevice As Integer, ByVal strFileName As String, ByVal Mode As Short) As Integer
 	''' <summary>
 	''' Sizes and offsets in the file calls are in bytes while the buffer is Short, so a sample
 	''' count doubles: 1024 samples are 2048 bytes.
@@ -253,7 +253,7 @@ Module PXI8622
 	''' <summary>
 	''' Returns a 64-bit Long, so free space above 2,147,483,647 bytes still fits.
 	''' </summary>
-	Public Declare Function PXI8622_GetDiskFreeBytes Lib "PXI8622" (ByRef strDiskName As String) As Long
+	Public Declare Function PXI8622_GetDiskFreeBytes Lib "PXI8622" (ByVal strDiskName As String) As Long
 	'Thread Function
 	Public Declare Function PXI8622_CreateSystemEvent Lib "PXI8622" () As Integer
 	Public Declare Function PXI8622_ReleaseSystemEvent Lib "PXI8622" (ByVal hEvent As Integer) As Boolean
@@ -262,13 +262,13 @@ Module PXI8622
 	'Tool Function
 	Public Declare Function PXI8622_DelayTimeUs Lib "PXI8622" (ByVal hDevice As Integer, ByVal nTimeUs As Integer) As Boolean
 	Public Declare Function PXI8622_kbhit Lib "PXI8622" () As Boolean
-	Public Declare Function PXI8622_getch Lib "PXI8622" () As String
+	Public Declare Function PXI8622_getch Lib "PXI8622" () As Integer
 	'Ini FIle Functions
-	Public Declare Function PXI8622_SaveParaInt Lib "PXI8622" (ByVal hDevice As Integer, ByRef strParaName As String, ByVal nValue As Short) As Boolean
-	Public Declare Function PXI8622_LoadParaInt Lib "PXI8622" (ByVal hDevice As Integer, ByRef strParaName As String, ByVal nDefaultVal As Short) As Short
-	Public Declare Function PXI8622_SaveParaString Lib "PXI8622" (ByVal hDevice As Integer, ByRef strParaName As String, ByRef strParaVal As String) As Boolean
-	Public Declare Function PXI8622_LoadParaString Lib "PXI8622" (ByVal hDevice As Integer, ByRef strParaName As String, ByRef strParaVal As String, ByRef strDefaultVal As String) As Boolean
+	Public Declare Function PXI8622_SaveParaInt Lib "PXI8622" (ByVal hDevice As Integer, ByVal strParaName As String, ByVal nValue As Short) As Boolean
+	Public Declare Function PXI8622_LoadParaInt Lib "PXI8622" (ByVal hDevice As Integer, ByVal strParaName As String, ByVal nDefaultVal As Short) As Short
+	Public Declare Function PXI8622_SaveParaString Lib "PXI8622" (ByVal hDevice As Integer, ByVal strParaName As String, ByVal strParaVal As String) As Boolean
+	Public Declare Function PXI8622_LoadParaString Lib "PXI8622" (ByVal hDevice As Integer, ByVal strParaName As String, ByVal strParaVal As String, ByVal strDefaultVal As String) As Boolean
 	'All Error Reporting Functions
-	Public Declare Function PXI8622_GetLastErrorEx Lib "PXI8622" (ByRef strFuncName As String, ByRef strErrorMsg As String) As Short
+	Public Declare Function PXI8622_GetLastErrorEx Lib "PXI8622" (ByVal strFuncName As String, ByVal strErrorMsg As String) As Short
 End Module
 End Namespace

@@ -1,8 +1,8 @@
 Namespace Sys
 Module Wave
     ''' <summary>
-    ''' Every index in the sine, random, triangle and DC generators is offset by this value. The
-    ''' target array must hold at least SegmentAddr + BufferSize samples, or an
+    ''' Every index in the sine, random, pulse, triangle and DC generators is offset by this
+    ''' value. The target array must hold at least SegmentAddr + BufferSize samples, or an
     ''' IndexOutOfRangeException is thrown.
     ''' </summary>
     Public SegmentAddr As Integer     '内存段的起始地址
@@ -57,9 +57,9 @@ Module Wave
         '这里使用的是一种简单的算法, 可以用更高效的算法代替.
         '这个算法一共用了Cycle个值来表示SIN的一个周期, 所以误差会比较大.
         For nPointCount = 0 To BufferSize - 1
-            ' Sin times 32768 plus 32767 spans -1 to 65535: a quarter cycle gives about 65535 and
+            ' Sin times 2048 plus 2047 spans -1 to 4095: a quarter cycle gives about 4095 and
             ' three quarters about -1. Cycle must not be zero, since Integer Mod by zero throws.
-            TempData(nPointCount + SegmentAddr) = Convert.ToInt32(Math.Sin(6.28 * (nPointCount Mod Cycle) / Cycle) * 32768 + 32767)
+            TempData(nPointCount + SegmentAddr) = Convert.ToInt32(Math.Sin(6.28 * (nPointCount Mod Cycle) / Cycle) * 2048 + 2047)
             ' -1 cannot go into a UInt16 element, so it is clamped to 0 before being copied to
             ' DataBuffer.
             If TempData(nPointCount + SegmentAddr) = -1 Then
@@ -107,16 +107,15 @@ Module Wave
         '要求脉冲之间的间隔均匀,且能指定占空比的话,请自行编程实现.
         For nPointCount = 0 To BufferSize - 1
             ' The level flips every 32 samples, giving a 64-sample period with 50% duty. For
-            ' example, samples 0 to 31 are 4095 and 32 to 63 are 0. Writes start at index 0, not
-            ' at SegmentAddr.
+            ' example, samples 0 to 31 are 4095 and 32 to 63 are 0.
             If (nPointCount Mod Amplitude) = 0 Then
                 '本判断条件为num\32时, 也就是一共有num/32个脉冲.
                 nFlag = Not nFlag
             End If
             If nFlag Then
-                DataBuffer(nPointCount) = 1024 * 4 - 1
+                DataBuffer(nPointCount + SegmentAddr) = 1024 * 4 - 1
             Else
-                DataBuffer(nPointCount) = 0
+                DataBuffer(nPointCount + SegmentAddr) = 0
             End If
         Next nPointCount
 
