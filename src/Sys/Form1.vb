@@ -15,7 +15,7 @@ Public Class Form1
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This is a decelerating stop, and it runs only when the form closes.
-        ART1010_DecStop(hDevice, 3)
+        ART1010_DecStop(hDevice, ART1010_XYAXIS)
         ART1010_ReleaseDevice(hDevice)
     End Sub
 
@@ -24,10 +24,10 @@ Public Class Form1
 
         ' AxisNum must be set before the counter calls below, which choose the axis through it;
         ' the tick handler reads it too.
-        LCX.AxisNum = 1
-        LCX.LV_DV = 0
+        LCX.AxisNum = ART1010_XAXIS
+        LCX.LV_DV = ART1010_LV
         LCX.Mode = 0
-        LCX.Line_Curve = 0
+        LCX.Line_Curve = ART1010_LINE
         DLX.Multiple = 1
         DLX.Acceleration = 2500
         DLX.AccelerationK = 1000
@@ -35,11 +35,11 @@ Public Class Form1
         DLX.StartSpeed = 100
         DLX.DriveSpeed = 8000
         LCX.nPulseNum = 140000
-        LCX.Direction = 1
+        LCX.Direction = ART1010_PDIRECTION
 
         '我们想将轴1的逻辑位置计数器的值设置为0
 
-        '调用下面的这个函数之后，我们可以通过PXI1010_ReadLP方法来读取轴1的逻辑位置计数器的值，会发现该值为0
+        '调用下面的这个函数之后，我们可以通过ART1010_ReadLP方法来读取轴1的逻辑位置计数器的值，会发现该值为0
         ART1010_SetLP(hDevice, LCX.AxisNum, 0)
 
         ' 为了保证逻辑位置计数器和编码器计数器一样，调用下面的函数，将轴1的编码器计数器的值也设置为0
@@ -47,7 +47,7 @@ Public Class Form1
 
         '--------------------------------------------------------------
         ' 在每次启动之前，我们建议您调用下面的函数，这样可以保证电脑上面开启了我们所提供的
-        ' S曲线PC软件。对于提到的PXI1010_SetAccofst这个函数，是协助我们调试曲线用的，正常使
+        ' S曲线PC软件。对于提到的ART1010_SetAccofst这个函数，是协助我们调试曲线用的，正常使
         ' 用时不用考虑，故第三个参数Accofst设置为0，在前面的章节中也提到过，我们再说一次:
         ' 对于S曲线，有一个加速度误差值，即Accofst，可以这样理解，在设定的Acceleration、
         ' AccelerationK以及StartSpeed下，增大或减少加速假设为Accofst，那么无论初速度多
@@ -65,10 +65,10 @@ Public Class Form1
 
         '-----------------------------------------------------------------
 
-        LCY.AxisNum = 2
-        LCY.LV_DV = 0
+        LCY.AxisNum = ART1010_YAXIS
+        LCY.LV_DV = ART1010_LV
         LCY.Mode = 0
-        LCY.Line_Curve = 0
+        LCY.Line_Curve = ART1010_LINE
         DLY.Multiple = 1
         DLY.Acceleration = 2500
         DLY.AccelerationK = 1000
@@ -77,7 +77,7 @@ Public Class Form1
         ' Axis 2 has the same speed settings as axis 1 but 30000 fewer pulses, so it reaches its
         ' target first.
         LCY.nPulseNum = 110000
-        LCY.Direction = 1
+        LCY.Direction = ART1010_PDIRECTION
 
         ' 我们想将轴2的逻辑位置计数器的值设置为0
         ART1010_SetLP(hDevice, LCY.AxisNum, 0)
