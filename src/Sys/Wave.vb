@@ -51,8 +51,6 @@ Module Wave
         ' TempData has 1024 * 1024 entries, so nPointCount + SegmentAddr must also stay below
         ' 1048576.
         Dim TempData() As Integer = New Integer(1024 * 1024 - 1) {}
-        Dim Amplitude As Integer
-        Amplitude = 64    '指定幅度.
 
         '这里使用的是一种简单的算法, 可以用更高效的算法代替.
         '这个算法一共用了Cycle个值来表示SIN的一个周期, 所以误差会比较大.
@@ -79,9 +77,7 @@ Module Wave
     '       如果函数调用成功, 返回1; 否则返回0.
     Public Function GenerateRandWave(ByVal DataBuffer() As UInt16, ByVal BufferSize As Integer) As Integer
         Dim nPointCount As Integer
-        Dim Amplitude As Integer
 
-        Amplitude = 32    '指定幅度.
         For nPointCount = 0 To BufferSize - 1
             ' Rnd returns a value in [0, 1), so samples fall in 0 to 4095. Without Randomize, the
             ' same sequence repeats on each run.
@@ -166,8 +162,6 @@ Module Wave
     '       如果函数调用成功, 返回1; 否则返回0.
     Public Function GenerateDCWave(ByVal DataBuffer() As UInt16, ByVal BufferSize As Integer) As Integer
         Dim nPointCount As Integer
-        Dim Amplitude As Integer
-        Amplitude = 1024 / 4
 
         For nPointCount = 0 To BufferSize - 1
             DataBuffer(nPointCount + SegmentAddr) = 0
