@@ -29,7 +29,7 @@ Friend Module CPCI2307
 	''' <summary>
 	''' ByRef passes the address of the caller's UInteger, not its value.
 	''' </summary>
-	Declare Function CPCI2307_WritePortByte Lib "CPCI2307" (ByVal hDevic As IntPtr, ByRef pbPort As UInteger, ByVal Value As Byte) As Boolean
+	Declare Function CPCI2307_WritePortByte Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger, ByVal Value As Byte) As Boolean
 	Declare Function CPCI2307_WritePortWord Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger, ByVal Value As UInt16) As Boolean
 	Declare Function CPCI2307_WritePortULong Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef bPort As UInteger, ByVal Value As UInteger) As Boolean
 	Declare Function CPCI2307_ReadPortByte Lib "CPCI2307" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger) As Int32

@@ -23,7 +23,7 @@ Module PXI2511
 	Declare Function PXI2511_GetDeviceDI Lib "PXI2511_32" (ByVal hDevice As IntPtr, ByVal bDISts() As Byte) As Boolean
 	Declare Function PXI2511_GetDeviceAddr Lib "PXI2511_32" (ByVal hDevice As IntPtr, ByRef LinearAddr As UInteger, ByRef PhysAddr As UInteger, ByVal RegisterID As Integer) As Boolean
 
-	Declare Function PXI2511_WritePortByte Lib "PXI2511_32" (ByVal hDevic As IntPtr, ByRef pbPort As UInteger, ByVal Value As Byte) As Boolean
+	Declare Function PXI2511_WritePortByte Lib "PXI2511_32" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger, ByVal Value As Byte) As Boolean
 	Declare Function PXI2511_WritePortWord Lib "PXI2511_32" (ByVal hDevice As IntPtr, ByRef pbPort As UInteger, ByVal Value As UInt16) As Boolean
 	Declare Function PXI2511_WritePortULong Lib "PXI2511_32" (ByVal hDevice As IntPtr, ByRef bPort As UInteger, ByVal Value As UInteger) As Boolean
 

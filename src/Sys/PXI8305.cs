@@ -71,7 +71,8 @@ namespace Sys
         public const int PXI8305_GATEMODE_POSITIVE_2 = 2;
         public const int PXI8305_GATEMODE_POSITIVE_3 = 3;
         public const int PXI8305_GATEMODE_POSITIVE_4 = 4;
-        public const int PXI8305_GATEMODE_RISING_5 = 5; public const int PXI8305_modeRead = 0; 
+        public const int PXI8305_GATEMODE_RISING_5 = 5;
+        public const int PXI8305_modeRead = 0; 
         public const int PXI8305_modeWrite = 0x1; 
         public const int PXI8305_modeReadWrite = 0x2; 
         /// <summary>
